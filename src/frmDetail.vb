@@ -80,4 +80,9 @@ Public Class frmDetail
     Public Shared Sub ExportReglCSV()
         Export.ExportReglCSV()
     End Sub
+
+    Public Shared Sub UpdateExtModule()
+        ' The host replaces the loaded DLL; the module only tells which assembly is its own.
+        UpdateExtension(GetType(frmDetail).Assembly)
+    End Sub
 End Class

@@ -55,6 +55,30 @@ Public Class frmModel
         db.SubmitChanges()
 	End Sub
 
+    ''' <summary>
+    ''' Shows the models of the checked category and supplier filters, with their category's accounts
+    ''' and their own, under the grid's DataPropertyNames.
+    ''' </summary>
+    Private Sub btFilterModel_Click(sender As Object, e As EventArgs)
+        Dim q = From m In db.Models Join c In db.Categories On m.idCateg Equals c.id
+                Join sc In db.SousCategories On m.idSousCateg Equals sc.id
+                Join f In db.FournMags On m.idFourn Equals f.id
+        If chkCateg.Checked Then
+            Dim idCateg As Integer = CType(cbCateg.SelectedValue, Integer)
+            q = q.Where(Function(x) x.m.idCateg = idCateg)
+        End If
+        If chkFourn.Checked Then
+            Dim idFourn As Integer = CType(cbFourn.SelectedValue, Integer)
+            q = q.Where(Function(x) x.m.idFourn = idFourn)
+        End If
+        ModelBindingSource.DataSource = (From x In q Order By x.m.nom Select New With {.idMod = x.m.id, .fourn = x.f.raison_sociale, .cat = x.c.nom, .scat = x.sc.nom, .model = x.m.nom,
+            .catAccountNat = x.c.compteNat, .catAccountExport = x.c.compteExport, .catAccountCE = x.c.compteCE, .catAccountFRExo = x.c.compteFRExo,
+            .modelAccountNat = x.m.compteNat, .modelAccountExport = x.m.compteExport, .modelAccountCE = x.m.compteCE, .modelAccountFRExo = x.m.compteFRExo}).ToList()
+        ' The grid maps its columns to the new properties only when its DataSource is set again.
+        ModelDataGridView.DataSource = Nothing
+        ModelDataGridView.DataSource = ModelBindingSource
+    End Sub
+
     Private Sub ModelDataGridView_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ModelDataGridView.CellEndEdit
 
     End Sub
