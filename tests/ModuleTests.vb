@@ -46,3 +46,30 @@ Public Class ModuleTests
         IO.File.Delete(file)
     End Sub
 End Class
+
+Public Class UpdateTests
+
+    <Fact>
+    Public Sub UpdateExtModulePutsANewerBuildInPlaceAndLeavesAnUpToDateModule()
+        Dim target = GetType(frmDetail).Assembly.Location
+        Dim loaded = IO.File.ReadAllBytes(target)
+        Dim folder = Directory.CreateDirectory(Path.Combine(Application.StartupPath, "update")).FullName
+        Dim build = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("extSage") With {.Version = New Version(99, 0)}, Emit.AssemblyBuilderAccess.Save, folder)
+        build.DefineDynamicModule("extSage", "extSage.dll")
+        build.Save("extSage.dll")
+        Try
+            WhenShown(Of Form)(Sub(f) f.Close())
+            frmDetail.UpdateExtModule()
+            Assert.Equal(IO.File.ReadAllBytes(Path.Combine(folder, "extSage.dll")), IO.File.ReadAllBytes(target))
+            IO.File.Delete(target)
+            IO.File.Move(target & ".old", target)
+
+            IO.File.Delete(Path.Combine(folder, "extSage.dll"))
+            WhenShown(Of Form)(Sub(f) f.Close())
+            frmDetail.UpdateExtModule()
+            Assert.Equal(loaded, IO.File.ReadAllBytes(target))
+        Finally
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+End Class
