@@ -9,11 +9,15 @@ Imports Syvoza.slConnect
 Public Class Export
 
     Public Shared Sub ExportFact(ByVal isFourn As Boolean)
-        Run(Function(db, f, askFile) WriteFact(db, isFourn, False, f.elemSel.SelectedIds, f.StartDate, f.EndDate, f.IncludeExported, askFile), False, "facture")
+        ExportFact(isFourn, False)
     End Sub
 
     Public Shared Sub ExportFactCSV(ByVal isFourn As Boolean)
-        Run(Function(db, f, askFile) WriteFact(db, isFourn, True, f.elemSel.SelectedIds, f.StartDate, f.EndDate, f.IncludeExported, askFile), True, "facture")
+        ExportFact(isFourn, True)
+    End Sub
+
+    Private Shared Sub ExportFact(ByVal isFourn As Boolean, ByVal csv As Boolean)
+        Run(Function(db, f, askFile) WriteFact(db, isFourn, csv, f.elemSel.SelectedIds, f.StartDate, f.EndDate, f.IncludeExported, askFile), csv, "facture")
     End Sub
 
     Public Shared Sub ExportReglCSV()
@@ -56,9 +60,7 @@ Public Class Export
                         Where stores.Contains(r.idMag) AndAlso r.type = type AndAlso r.dateFact >= startDate.Date AndAlso r.dateFact < dayAfter AndAlso (includeExported OrElse Not r.exported)
                         Order By r.dateFact, r.numero).ToList().GroupBy(Function(r) r.id).ToList()
         If invoices.Count = 0 Then Return 0
-        Dim file = askFile()
-        If file Is Nothing Then Return -1
-        Save(invoices.SelectMany(Function(i) FactEntries(i.ToList(), isFourn)), csv, file)
+        If Not Save(invoices.SelectMany(Function(i) FactEntries(i.ToList(), isFourn)), csv, askFile) Then Return -1
         ' The mapping cannot write SAGE_Facture back: the flag is set by a command.
         Dim ids = invoices.Select(Function(i) CObj(i.Key)).ToList()
         db.ExecuteCommand("UPDATE dbo.SAGE_Facture SET exported = 1 WHERE type = {0} AND id IN (" & String.Join(", ", ids.Select(Function(id, n) "{" & (n + 1) & "}")) & ")", {CObj(type)}.Concat(ids).ToArray())
@@ -115,16 +117,17 @@ Public Class Export
             count += 1
         Next
         If count = 0 Then Return 0
-        Dim file = askFile()
-        If file Is Nothing Then Return -1
-        Save(entries, True, file)
-        Return count
+        Return If(Save(entries, True, askFile), count, -1)
     End Function
 
-    Private Shared Sub Save(ByVal entries As IEnumerable(Of Entry), ByVal csv As Boolean, ByVal file As String)
+    ''' <summary>Writes the entries to the file askFile gives; False when it gives none.</summary>
+    Private Shared Function Save(ByVal entries As IEnumerable(Of Entry), ByVal csv As Boolean, ByVal askFile As Func(Of String)) As Boolean
+        Dim file = askFile()
+        If file Is Nothing Then Return False
         Dim lines = If(csv, {"Journal;Date;Compte;Tiers;Piece;Libelle;Debit;Credit;Echeance"}.Concat(entries.Select(AddressOf CsvLine)), entries.Select(AddressOf PnmLine))
         IO.File.WriteAllText(file, String.Join(vbCrLf, lines) & vbCrLf, Text.Encoding.GetEncoding(1252))
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' Columns: 1-3 journal, 4-9 date, 10-11 piece type, 12-24 general account, 25 X on the third

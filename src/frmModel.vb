@@ -74,7 +74,8 @@ Public Class frmModel
         ModelBindingSource.DataSource = (From x In q Order By x.m.nom Select New With {.idMod = x.m.id, .fourn = x.f.raison_sociale, .cat = x.c.nom, .scat = x.sc.nom, .model = x.m.nom,
             .catAccountNat = x.c.compteNat, .catAccountExport = x.c.compteExport, .catAccountCE = x.c.compteCE, .catAccountFRExo = x.c.compteFRExo,
             .modelAccountNat = x.m.compteNat, .modelAccountExport = x.m.compteExport, .modelAccountCE = x.m.compteCE, .modelAccountFRExo = x.m.compteFRExo}).ToList()
-        ' The grid maps its columns to the new properties only when its DataSource is set again.
+        ' Under Mono the grid maps its columns to the new list's properties only when its DataSource
+        ' is set again.
         ModelDataGridView.DataSource = Nothing
         ModelDataGridView.DataSource = ModelBindingSource
     End Sub

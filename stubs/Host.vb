@@ -18,7 +18,7 @@ Namespace Syvoza
             Dim items As New List(Of cMenuDest)
             entry.GetMethod("AddMenuItems").Invoke(Nothing, {items})
 
-            Dim window As New Form With {.Text = "Syvoza", .Width = 1100, .Height = 140}
+            Dim window As New Form With {.Text = "Syvoza - " & items(0).Tab & " / " & items(0).Group, .Width = 1100, .Height = 140}
             Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
             Dim tips As New ToolTip
             For Each item In items
@@ -32,7 +32,6 @@ Namespace Syvoza
                 AddHandler bt.Click, Sub() entry.GetMethod(action).Invoke(Nothing, Nothing)
                 bar.Controls.Add(bt)
             Next
-            window.Text = "Syvoza - " & items(0).Tab & " / " & items(0).Group
             window.Controls.Add(bar)
             Application.Run(window)
         End Sub
