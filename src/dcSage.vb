@@ -63,15 +63,15 @@ Public Class Categorie
     <Column(DbType:="Int NOT NULL", IsPrimaryKey:=True)> _
     Public Property id() As Integer
     <Column(DbType:="VarChar(50) NOT NULL", CanBeNull:=False)> _
-    Public Property nom() As String
+    Public Property Nom() As String
     <Column(DbType:="VarChar(13)")> _
-    Public Property compteNat() As String
+    Public Property CompteNat() As String
     <Column(DbType:="VarChar(13)")> _
-    Public Property compteExport() As String
+    Public Property CompteExport() As String
     <Column(DbType:="VarChar(13)")> _
-    Public Property compteCE() As String
+    Public Property CompteCE() As String
     <Column(DbType:="VarChar(13)")> _
-    Public Property compteFRExo() As String
+    Public Property CompteFRExo() As String
 End Class
 
 <Table(Name:="dbo.SousCategorie")> _

@@ -6,10 +6,13 @@ Public Class AccountTests
     <Fact>
     Public Sub CategAccountSavesOnValiderNotOnAnnulerAndLeavesOutIdZero()
         FreshDb()
-        Dim names As List(Of String) = Nothing
+        Dim names, sorted As List(Of String)
         WhenShown(Of frmCateg)(Sub(f)
-                                   names = f.DataGridView.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Nom").Value)).ToList()
+                                   Dim read = Function() f.DataGridView.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Nom").Value)).ToList()
+                                   names = read()
                                    f.DataGridView.Rows(0).Cells("CompteNat").Value = "706000"
+                                   f.DataGridView.Sort(f.DataGridView.Columns("Nom"), ComponentModel.ListSortDirection.Descending)
+                                   sorted = read()
                                    f.btOk.PerformClick()
                                End Sub)
         frmDetail.CategAccount()
@@ -20,6 +23,7 @@ Public Class AccountTests
         frmDetail.CategAccount()
 
         Assert.Equal({"Chaussures", "Vestes"}, names)
+        Assert.Equal({"Vestes", "Chaussures"}, sorted)
         Assert.Equal("706000", New dcSageDataContext(gTxMgr.cx).Categories.Single(Function(c) c.id = 2).compteNat)
     End Sub
 
