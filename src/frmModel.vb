@@ -86,14 +86,14 @@ Public Class frmModel
 
     ''' <summary>
     ''' Only the model account column of the checked scheme is visible, so the checked radio button
-    ''' tells which field the edited cell maps to. An emptied cell holds Nothing, so no account is
-    ''' written for it.
+    ''' tells which field the edited cell maps to. An emptied cell holds Nothing, which clears the
+    ''' account; a failure is shown.
     ''' </summary>
     Private Sub ModelDataGridView_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ModelDataGridView.CellValueChanged
         If isInitialized Then
             Try
                 Dim ct As Integer = CType(ModelDataGridView("idMod", e.RowIndex).Value, Integer)
-                Dim s As String = ModelDataGridView(e.ColumnIndex, e.RowIndex).Value.ToString
+                Dim s As String = TryCast(ModelDataGridView(e.ColumnIndex, e.RowIndex).Value, String)
                 If rbNational.Checked Then
                     Dim m = (From md In db.Models Where md.id = ct).First
                     m.compteNat = s
@@ -112,7 +112,7 @@ Public Class frmModel
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Text)
             End Try
 
         End If

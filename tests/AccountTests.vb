@@ -50,6 +50,8 @@ Public Class AccountTests
                                        shown.Add(f.ModelDataGridView.Columns(columns(i)).Visible AndAlso f.ModelDataGridView.Columns(5 + i).Visible)
                                        f.ModelDataGridView(columns(i), 0).Value = "70" & i
                                    Next
+                                   f.rbNational.Checked = True
+                                   f.ModelDataGridView("CmptModelNat", 1).Value = Nothing
                                    f.btOk.PerformClick()
                                End Sub)
         frmDetail.ModelAccount()
@@ -59,5 +61,6 @@ Public Class AccountTests
         Assert.Equal({True, True, True, True}, shown)
         Dim blazer = New dcSageDataContext(gTxMgr.cx).Models.Single(Function(m) m.nom = "Blazer")
         Assert.Equal({"700", "701", "702", "703"}, {blazer.compteNat, blazer.compteExport, blazer.compteCE, blazer.compteFRExo})
+        Assert.Null(New dcSageDataContext(gTxMgr.cx).Models.Single(Function(m) m.nom = "Parka").compteNat)
     End Sub
 End Class
