@@ -86,8 +86,8 @@ Public Class frmModel
 
     ''' <summary>
     ''' Only the model account column of the checked scheme is visible, so the checked radio button
-    ''' tells which field the edited cell maps to. An emptied cell holds Nothing, which clears the
-    ''' account; a failure is shown.
+    ''' tells which field the edited cell maps to. An emptied cell holds DBNull or Nothing, not a
+    ''' String, so TryCast gives Nothing and the account is cleared; a failure is shown.
     ''' </summary>
     Private Sub ModelDataGridView_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ModelDataGridView.CellValueChanged
         If isInitialized Then
