@@ -92,22 +92,22 @@ Public Class frmModel
     Private Sub ModelDataGridView_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ModelDataGridView.CellValueChanged
         If isInitialized Then
             Try
-                Dim ct As Integer = CType(ModelDataGridView("idMod", e.RowIndex).Value, Integer)
+                Dim idModel As Integer = CType(ModelDataGridView("idMod", e.RowIndex).Value, Integer)
                 Dim s As String = TryCast(ModelDataGridView(e.ColumnIndex, e.RowIndex).Value, String)
                 If rbNational.Checked Then
-                    Dim m = (From md In db.Models Where md.id = ct).First
+                    Dim m = (From md In db.Models Where md.id = idModel).First
                     m.compteNat = s
 
                 ElseIf rbInternational.Checked Then
-                    Dim m = (From md In db.Models Where md.id = ct).First
+                    Dim m = (From md In db.Models Where md.id = idModel).First
                     m.compteExport = s
 
                 ElseIf rbCE.Checked Then
-                    Dim m = (From md In db.Models Where md.id = ct).First
+                    Dim m = (From md In db.Models Where md.id = idModel).First
                     m.compteCE = s
 
                 ElseIf rbFrExo.Checked Then
-                    Dim m = (From md In db.Models Where md.id = ct).First
+                    Dim m = (From md In db.Models Where md.id = idModel).First
                     m.compteFRExo = s
 
                 End If
