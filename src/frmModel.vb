@@ -22,7 +22,7 @@ Public Class frmModel
         cbCateg.ValueMember = "id"
         cbCateg.DisplayMember = "nom"
 
-        FournBindingSource.DataSource = (From f In db.FournMags Where CType(f.Type, Integer) = 1 Order By f.raison_sociale Select New With {f.id, f.raison_sociale})
+        FournBindingSource.DataSource = (From f In db.FournMags Where f.Type = 1 Order By f.raison_sociale Select New With {f.id, f.raison_sociale})
         cbFourn.ValueMember = "id"
         cbFourn.DisplayMember = "raison_sociale"
 
